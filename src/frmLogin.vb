@@ -518,7 +518,7 @@ ERROR_CHPWD:
             If cboEnvironment.SelectedIndex <> -1 Then
                 txtUserNo.Focus()
             End If
-            lblTitle1.Text = ChgTranslateName("WECOME USE", "en")
+            lblTitle1.Text = ChgTranslateName("WECOME USE", gLanguageMode)
 
 
             If gSettingMode <> String.Empty Then
@@ -740,7 +740,7 @@ ERROR_CHPWD:
             End If
 
             For Each custmenuNode As XmlNode In oSection.ChildNodes
-                cboLanguageMode.Items.Add(custmenuNode.Name, custmenuNode.Attributes.Item("DisplayName").Value)
+                cboLanguageMode.Items.Add(custmenuNode.Name, custmenuNode.Attributes("DisplayName").Value)
             Next
             If cboLanguageMode.Items.Count > 0 Then
                 cboLanguageMode.Text = cboLanguageMode.Items(0).DisplayText
@@ -748,9 +748,9 @@ ERROR_CHPWD:
             '由AppSetting指定預設語系
             Dim xmlList As XmlNodeList = COM_Kit.clsGlobalVariables.gConfigFile.SelectNodes("//configuration/appSettings/add")
             For Each xmlNode As XmlNode In xmlList
-                If xmlNode.Attributes.Item("key").Value = "LanguageMode" Then
-                    If xmlNode.Attributes.Item("value").Value.ToString <> "" Then
-                        COM_Kit.clsGlobalVariables.gLanguageMode = xmlNode.Attributes.Item("value").Value.ToString
+                If xmlNode.Attributes("key").Value = "LanguageMode" Then
+                    If xmlNode.Attributes("value").Value.ToString <> "" Then
+                        COM_Kit.clsGlobalVariables.gLanguageMode = xmlNode.Attributes("value").Value.ToString
                         cboLanguageMode.Value = COM_Kit.clsGlobalVariables.gLanguageMode
                         Exit For
                     End If
@@ -772,7 +772,7 @@ ERROR_CHPWD:
 
             For Each custmenuNode As XmlNode In oSection.ChildNodes
 
-                cboEnvironment.Items.Add(custmenuNode.Name, custmenuNode.Attributes.Item("DisplayName").Value)
+                cboEnvironment.Items.Add(custmenuNode.Name, custmenuNode.Attributes("DisplayName").Value)
             Next
             If cboEnvironment.Items.Count > 0 Then
                 cboEnvironment.Text = cboEnvironment.Items(0).DisplayText

@@ -256,4 +256,53 @@ Partial Public Class frmMain
     Private dicOpenForms As New Dictionary(Of String, Form)
     Private Const DF_GROUP As String = "DEFAULT"
 #End Region
+#Region "Form Event"
+    ''' <summary>
+    ''' The environment's display name, chosen in the login window; it shows in lblLogo2.
+    ''' </summary>
+    Public Property Logo2 As String
+        Get
+            Return lblLogo2.Text
+        End Get
+        Set(value As String)
+            lblLogo2.Text = value
+        End Set
+    End Property
+
+    Private Sub frmMain_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        Application.AddMessageFilter(Me)
+        _LastActive = Now
+        lblUser.Text = COM_Kit.clsGlobalVariables.gUserName
+        lblEnvironment.Text = COM_Kit.clsGlobalVariables.gSettingMode
+        COM_Kit.clsKit.ExeChangeResource(Me, COM_Kit.clsGlobalVariables.gLanguageMode)
+    End Sub
+
+    Private Sub frmMain_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
+        txtHotKey.Focus()
+    End Sub
+
+    Private Sub frmMain_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles Me.KeyPress
+        If e.KeyChar = Convert.ToChar(13) Then
+            SendKeys.Send("{TAB}")
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The login window only hides itself, so closing the main window ends the program.
+    ''' </summary>
+    Private Sub frmMain_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+        Application.RemoveMessageFilter(Me)
+        Application.Exit()
+    End Sub
+
+    ''' <summary>
+    ''' Notes the time of the last key or mouse press in _LastActive; no message is swallowed.
+    ''' </summary>
+    Public Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
+        If m.Msg = WM_KEYDOWN OrElse m.Msg = WM_LBUTTONDOWN OrElse m.Msg = WM_RBUTTONDOWN Then
+            _LastActive = Now
+        End If
+        Return False
+    End Function
+#End Region
 End Class
