@@ -12,10 +12,15 @@ Public Class Program
     Public ReadOnly Login As MESSeries.frmLogin
 
     Public Sub New()
+        uiThread.IsBackground = True
         uiThread.SetApartmentState(ApartmentState.STA)
         uiThread.Start()
         Login = WaitForm("frmLogin")
-        Read(Function() Login.Created)
+        ' Load may let messages through (DoEvents) while it updates the resources; it is done
+        ' when the title shows the version.
+        Do Until Read(Function() Login.Text.StartsWith("IMES"))
+            Thread.Sleep(100)
+        Loop
     End Sub
 
     ''' <summary>The control of that name in the window, inside panels too.</summary>
@@ -38,13 +43,13 @@ Public Class Program
         Return CType(Login.Invoke(reader), T)
     End Function
 
-    ''' <summary>The shown window of that name, or any window but the program's two, within 20 s.</summary>
+    ''' <summary>The shown window of that name, or else any message (a window but the program's own), within 20 s.</summary>
     Public Shared Function WaitForm(Optional name As String = Nothing) As Form
         Dim deadline As Date = Now.AddSeconds(20)
         Do
             Try
                 For Each window As Form In Application.OpenForms
-                    If window.Visible AndAlso If(name Is Nothing, window.Name <> "frmLogin" AndAlso window.Name <> "frmMain", window.Name = name) Then Return window
+                    If window.Visible AndAlso If(name Is Nothing, Not {"frmLogin", "frmMain", "frmChangePassword"}.Contains(window.Name), window.Name = name) Then Return window
                 Next
             Catch ex As InvalidOperationException
             End Try
@@ -78,7 +83,12 @@ Public Class Program
 
     Public Sub Dispose() Implements IDisposable.Dispose
         If uiThread.IsAlive Then
-            Act(Sub() Application.Exit())
+            Act(Sub()
+                    For Each window As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                        window.Close()
+                    Next
+                    Application.Exit()
+                End Sub)
             uiThread.Join(20000)
         End If
     End Sub
