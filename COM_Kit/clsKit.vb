@@ -136,16 +136,17 @@ Public Class clsKit
         Return key
     End Function
 
-    ''' <summary>Each [%key%] replaced by its translation in the current language.</summary>
-    Public Shared Function ChgTranslateName_Content(text As String) As String
-        Return Regex.Replace(text, "\[%(.*?)%\]",
-                             Function(m) ChgTranslateName(m.Groups(1).Value, clsGlobalVariables.gLanguageMode))
+    ''' <summary>Each [%key%] replaced by its translation in the language (the current one where none is given).</summary>
+    Public Shared Function ChgTranslateName_Content(text As String, Optional language As String = Nothing) As String
+        Dim translateInto As String = If(language, clsGlobalVariables.gLanguageMode)
+        Return Regex.Replace(text, "\[%(.*?)%\]", Function(m) ChgTranslateName(m.Groups(1).Value, translateInto))
     End Function
 
     ''' <summary>The code's message template with the translated text at {0}; the translated text where the code has none.</summary>
-    Public Shared Function ChgTranslateName_Msg(code As String, text As String) As String
-        Dim content As String = ChgTranslateName_Content(text)
-        Dim template As String = ChgTranslateName(code, clsGlobalVariables.gLanguageMode)
+    Public Shared Function ChgTranslateName_Msg(code As String, text As String, Optional language As String = Nothing) As String
+        Dim translateInto As String = If(language, clsGlobalVariables.gLanguageMode)
+        Dim content As String = ChgTranslateName_Content(text, translateInto)
+        Dim template As String = ChgTranslateName(code, translateInto)
         If template = code Then Return content
         Return String.Format(template, content)
     End Function

@@ -1,4 +1,3 @@
-Imports System.Text.RegularExpressions
 Imports COM_Kit
 
 Namespace iMESExceptionManager
@@ -10,10 +9,7 @@ Namespace iMESExceptionManager
         ''' language file has none) and, as details, the given message and stack.</summary>
         Public Shared Sub iMESShowDialog(code As String, message As String, stack As String,
                                          buttons As MessageBoxButtons, icon As MessageBoxIcon)
-            Dim text As String = Regex.Replace(message, "\[%(.*?)%\]",
-                                               Function(m) clsKit.ChgTranslateName(m.Groups(1).Value, LanguageMode))
-            Dim template As String = clsKit.ChgTranslateName(code, LanguageMode)
-            If template <> code Then text = String.Format(template, text)
+            Dim text As String = clsKit.ChgTranslateName_Msg(code, message, LanguageMode)
 
             Using dialog As New Form, lblMessage As New Label, txtDetail As New TextBox, btnOK As New Button
                 dialog.Text = code

@@ -33,8 +33,8 @@ Module WebMethods
     Private Function ChkUserSecurity(p As Dictionary(Of String, String)) As String
         Dim data As XmlDocument = LoadData()
         Dim user As XmlElement = FindUser(data, Value(p, "UserNo"))
-        If user Is Nothing Then Return FailReply("0000-202401", "Unknown user " & Value(p, "UserNo"))
-        If user("Password").InnerText <> Value(p, "Password") Then Return FailReply("0000-202402", "Wrong password")
+        Dim refused As String = CheckPassword(user, Value(p, "UserNo"), Value(p, "Password"))
+        If refused IsNot Nothing Then Return refused
 
         Dim values As New StringBuilder
         values.Append(Pair("username", user("UserName").InnerText))
@@ -52,8 +52,8 @@ Module WebMethods
     Private Function ChangePassword(p As Dictionary(Of String, String)) As String
         Dim data As XmlDocument = LoadData()
         Dim user As XmlElement = FindUser(data, Value(p, "UserNo"))
-        If user Is Nothing Then Return FailReply("0000-202401", "Unknown user " & Value(p, "UserNo"))
-        If user("Password").InnerText <> Value(p, "OldPassword") Then Return FailReply("0000-202402", "Wrong password")
+        Dim refused As String = CheckPassword(user, Value(p, "UserNo"), Value(p, "OldPassword"))
+        If refused IsNot Nothing Then Return refused
         user("Password").InnerText = Value(p, "NewPassword")
         user("ResetPassword").InnerText = "False"
         user("PasswordChangeDate").InnerText = Date.Today.ToString("yyyy-MM-dd")
@@ -140,6 +140,13 @@ Module WebMethods
         For Each user As XmlElement In data.DocumentElement.SelectNodes("User")
             If String.Equals(user("UserNo").InnerText, userNo, StringComparison.OrdinalIgnoreCase) Then Return user
         Next
+        Return Nothing
+    End Function
+
+    ' The fail reply for an unknown user or a wrong (encoded) password; Nothing when both are right.
+    Private Function CheckPassword(user As XmlElement, userNo As String, password As String) As String
+        If user Is Nothing Then Return FailReply("0000-202401", "Unknown user " & userNo)
+        If user("Password").InnerText <> password Then Return FailReply("0000-202402", "Wrong password")
         Return Nothing
     End Function
 
