@@ -9,7 +9,7 @@ if ! (exec 3<>/dev/tcp/127.0.0.1/8090) 2>/dev/null; then
   for i in $(seq 50); do (exec 3<>/dev/tcp/127.0.0.1/8090) 2>/dev/null && break; sleep 0.2; done
 fi
 if [ -z "$DISPLAY" ]; then
-  # A window manager gives the windows their title bars and focus.
-  exec xvfb-run -a -s "-screen 0 1280x800x24" bash -c "twm & exec mono src/bin/Debug/MESSeries.exe"
+  # A window manager gives the windows their title bars and focus; twm opens its fonts only in the C locale.
+  exec xvfb-run -a -s "-screen 0 1280x800x24" bash -c "LANG=C twm & exec mono src/bin/Debug/MESSeries.exe"
 fi
 exec mono src/bin/Debug/MESSeries.exe
