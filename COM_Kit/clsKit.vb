@@ -1,13 +1,10 @@
 Imports System.Globalization
-Imports System.Net
 Imports System.Security
 Imports System.Security.Cryptography
 Imports System.Text.RegularExpressions
 
 ''' <summary>Requests, SOAP calls, replies, settings and translation for the MES client.</summary>
 Public Class clsKit
-    Private Const SoapNs As String = "http://tempuri.org/"
-
 #Region "Request XML"
     Public Shared Function CombineXMLIdentity(computerName As String, userNo As String, sendTime As Date) As String
         Return "<identity><computername>" & SecurityElement.Escape(computerName) & "</computername>" &
@@ -38,38 +35,22 @@ Public Class clsKit
 #End Region
 
 #Region "Web service call"
-    ''' <summary>Calls "service.Method" on the MES host (SOAP 1.1) and returns the reply XML.
-    ''' A transport error or a SOAP fault throws. The flag is the callers' third argument and is not used.</summary>
+    ''' <summary>Calls "service.Method" on the MES host through clsWebService and returns the reply XML.
+    ''' What the call throws reaches the caller as it is. The flag is the callers' third argument and is not used.</summary>
     Public Shared Function InvokeSrv(functionName As String, InXml As String, flag As Boolean) As String
         Dim parts() As String = functionName.Split("."c)
         Dim service As String = parts(0)
-        Dim method As String = parts(1)
-        Dim url As String = If(clsGlobalVariables.gEnableSSL, "https://", "http://") &
-                            clsGlobalVariables.gMESWebServiceHost & "/" & service & "/" & service & ".asmx"
-        Dim body As String = "<?xml version=""1.0"" encoding=""utf-8""?>" &
-            "<soap:Envelope xmlns:soap=""http://schemas.xmlsoap.org/soap/envelope/""><soap:Body>" &
-            "<" & method & " xmlns=""" & SoapNs & """><InXml>" & SecurityElement.Escape(InXml) & "</InXml></" & method & ">" &
-            "</soap:Body></soap:Envelope>"
-        Dim reply As String
-        Using client As New WebClient
-            client.Encoding = Encoding.UTF8
-            client.Headers(HttpRequestHeader.ContentType) = "text/xml; charset=utf-8"
-            client.Headers("SOAPAction") = """" & SoapNs & method & """"
-            Try
-                reply = client.UploadString(url, body)
-            Catch ex As WebException When ex.Response IsNot Nothing
-                Dim fault As String
-                Using reader As New StreamReader(ex.Response.GetResponseStream(), Encoding.UTF8)
-                    fault = reader.ReadToEnd()
-                End Using
-                Dim faultString As Match = Regex.Match(fault, "<faultstring>.*?</faultstring>", RegexOptions.Singleline)
-                If Not faultString.Success Then Throw
-                Throw New Exception(XElement.Parse(faultString.Value).Value, ex)
-            End Try
+        Using client As New clsWebService
+            client.Url = If(clsGlobalVariables.gEnableSSL, "https://", "http://") &
+                         clsGlobalVariables.gMESWebServiceHost & "/" & service & "/" & service & ".asmx"
+            Select Case parts(1)
+                Case "ChkUserSecurity" : Return client.ChkUserSecurity(InXml)
+                Case "GetLicenseInfo" : Return client.GetLicenseInfo(InXml)
+                Case "ChangePassword" : Return client.ChangePassword(InXml)
+                Case "LoadParameter" : Return client.LoadParameter(InXml)
+            End Select
         End Using
-        Dim doc As New XmlDocument
-        doc.LoadXml(reply)
-        Return doc.GetElementsByTagName(method & "Result", SoapNs).Item(0).InnerText
+        Return Nothing
     End Function
 
     Public Shared Function invokeSrv_Session(functionName As String, InXml As String) As String

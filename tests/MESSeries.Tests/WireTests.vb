@@ -2,6 +2,7 @@ Imports System.Net
 Imports System.Net.Sockets
 Imports System.Security
 Imports System.Text
+Imports MESSeries.Tests.Program
 
 ' The tests share COM_Kit's global state, so they run one at a time.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
@@ -12,15 +13,14 @@ Public Class WireTests
     Private ReadOnly listener As New HttpListener
     Private path, soapAction, body As String
 
-    ' Answers one SOAP call on localhost with the given status and body, and keeps what was sent.
-    Private Sub Serve(status As Integer, reply As String)
+    ' Answers one call on localhost with the given status, type and body, keeps what was sent and gives the host.
+    Private Function Serve(status As Integer, contentType As String, reply As String) As String
         Dim probe As New TcpListener(IPAddress.Loopback, 0)
         probe.Start()
         Dim port As Integer = CType(probe.LocalEndpoint, IPEndPoint).Port
         probe.Stop()
         listener.Prefixes.Add("http://localhost:" & port & "/")
         listener.Start()
-        gMESWebServiceHost = "localhost:" & port
         listener.BeginGetContext(
             Sub(ar)
                 Dim ctx As HttpListenerContext = listener.EndGetContext(ar)
@@ -29,15 +29,17 @@ Public Class WireTests
                 body = New StreamReader(ctx.Request.InputStream).ReadToEnd()
                 Dim bytes As Byte() = Encoding.UTF8.GetBytes(reply)
                 ctx.Response.StatusCode = status
+                ctx.Response.ContentType = contentType
                 ctx.Response.ContentLength64 = bytes.Length
                 ctx.Response.OutputStream.Write(bytes, 0, bytes.Length)
                 ctx.Response.Close()
             End Sub, Nothing)
-    End Sub
+        Return "localhost:" & port
+    End Function
 
     <Fact>
     Public Sub RequestIsSentAsSoapAndTheReplyIsReadBack()
-        Serve(200, "<soap:Envelope xmlns:soap=""http://schemas.xmlsoap.org/soap/envelope/""><soap:Body>" &
+        gMESWebServiceHost = Serve(200, "text/xml; charset=utf-8", "<soap:Envelope xmlns:soap=""http://schemas.xmlsoap.org/soap/envelope/""><soap:Body>" &
               "<ChkUserSecurityResponse xmlns=""http://tempuri.org/""><ChkUserSecurityResult>" & SecurityElement.Escape(
               "<response><result>success</result><returnvalue><chkusersecurity><name>username</name>" &
               "<value>Administrator</value></chkusersecurity></returnvalue></response>") &
@@ -63,11 +65,16 @@ Public Class WireTests
     End Sub
 
     <Fact>
-    Public Sub SoapFaultThrowsItsMessage()
-        Serve(500, "<soap:Envelope xmlns:soap=""http://schemas.xmlsoap.org/soap/envelope/""><soap:Body><soap:Fault>" &
-              "<faultcode>soap:Client</faultcode><faultstring>Unknown method &lt;X&gt;</faultstring></soap:Fault></soap:Body></soap:Envelope>")
-        Dim ex = Assert.Throws(Of Exception)(Function() InvokeSrv("wsUSR.X", "<request/>", False))
-        Assert.Equal("Unknown method <X>", ex.Message)
+    Public Sub ErrorPageAtLoginShowsItsTitleAndNotItsDetail()
+        Dim host As String = Serve(500, "text/html", "<html><head><title>Runtime Error</title></head><body>SELECT * FROM pk_user</body></html>")
+        Using p As New Program
+            p.Run(Sub() gConfigFile.SelectSingleNode("//add[@key='Production.MesWebServiceHost']").Attributes("value").Value = host)
+            LoginTests.LogInAs(p, "ADMIN", "admin")
+            Dim seen As String = p.CloseMessage()
+            Assert.Contains("0000-202414", seen)
+            Assert.Contains("Runtime Error", seen)
+            Assert.DoesNotContain("pk_user", seen)
+        End Using
     End Sub
 
     <Fact>
