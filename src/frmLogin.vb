@@ -142,6 +142,7 @@ Public Class frmLogin
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
                     Me.Close()
+                    Exit Sub
                 End Try
             End If
 
@@ -647,6 +648,9 @@ ERROR_CHPWD:
             If ChkExecutionSuccess(returnXML) Then
                 'Retrieve XML text message of schema and data from output of web service.
                 strPara = returnXML.GetElementsByTagName("returnvalue").Item(0).SelectNodes("loadparameter").Item(0).SelectNodes("name").Item(0).InnerXml
+                If Not IsNothing(dsTemp.Tables(strPara)) Then
+                    dsTemp.Tables.Remove(strPara)
+                End If
                 XmlSchema = returnXML.DocumentElement.GetElementsByTagName("loadparameter").Item(0).SelectNodes("schema").Item(0).InnerXml
 
                 If XmlSchema <> "" Then
@@ -1058,6 +1062,7 @@ ERROR_CHPWD:
                         strUpdResMsg = Now.ToString("yyyy/MM/dd HH:mm:ss_fff") & ", FileName:" & rdv.Item("FileName").ToString & " matched, , LastWriteTime:" & Convert.ToDateTime(rdv.Item("ModifyDate")).ToString("yyyy/MM/dd HH:mm:ss") & "."
 
                     End If
+                    sbResouceFileCheck.AppendLine(strUpdResMsg)
 
 
                 End If
@@ -1071,12 +1076,13 @@ ERROR_CHPWD:
                 Dim blnLostEssentialFiles_NotExists As Boolean = False
                 Dim blnLostEssentialFiles_NotMatched As Boolean = False
                 For Each rdr As DataRow In dsGetFileListResult.Tables(0).Select("CopyFlag='Y'")
-                    If Not System.IO.File.Exists(strAppResFolder & rdr.Item("FileName").ToString) Then
+                    Dim thisFilePath As String = strAppResFolder & If(rdr.Item("FilePath").ToString.Trim = "", "", rdr.Item("FilePath").ToString & "\") & rdr.Item("FileName").ToString
+                    If Not System.IO.File.Exists(thisFilePath) Then
                         blnLostEssentialFiles_NotExists = True
                         Exit For
                     Else
                         Dim sngMySingleFileMd5Hash As String = ""
-                        sngMySingleFileMd5Hash = ComputeFileMd5Hash(strAppResFolder & rdr.Item("FileName").ToString, False, True, True)
+                        sngMySingleFileMd5Hash = ComputeFileMd5Hash(thisFilePath, False, True, True)
                         If sngMySingleFileMd5Hash <> rdr.Item("MD5Hash") Then
                             blnLostEssentialFiles_NotMatched = True
                             Exit For

@@ -17,8 +17,13 @@ Public Class Program
         uiThread.Start()
         Login = WaitForm("frmLogin")
         ' Load may let messages through (DoEvents) while it updates the resources; it is done
-        ' when the title shows the version.
+        ' when the title shows the version. A message before then fails the start with its text.
         Do Until Read(Function() Login.Text.StartsWith("IMES"))
+            If Read(Function() Application.OpenForms.Cast(Of Form).Any(Function(window) window IsNot Login AndAlso window.Visible)) Then
+                Dim seen As String = CloseMessage()
+                Dispose()
+                Throw New InvalidOperationException("Message at the start: " & seen)
+            End If
             Thread.Sleep(100)
         Loop
     End Sub
