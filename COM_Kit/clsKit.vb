@@ -113,7 +113,7 @@ Public Class clsKit
     ''' <summary>The key's translation in that language, the key itself where there is none.</summary>
     Public Shared Function ChgTranslateName(key As String, language As String) As String
         Dim translation As String = Nothing
-        If ResourceFileHanlder.GetDictionary(language).TryGetValue(key, translation) Then Return translation
+        If ResourceFileHandler.GetDictionary(language).TryGetValue(key, translation) Then Return translation
         Return key
     End Function
 
@@ -134,7 +134,7 @@ Public Class clsKit
 
     ''' <summary>Sets the captions of the form ("{FormName}") and its controls ("{FormName}.{ControlName}") that the language has.</summary>
     Public Shared Sub ExeChangeResource(form As Form, language As String)
-        Dim dict As Dictionary(Of String, String) = ResourceFileHanlder.GetDictionary(language)
+        Dim dict As Dictionary(Of String, String) = ResourceFileHandler.GetDictionary(language)
         If dict.ContainsKey(form.Name) Then form.Text = dict(form.Name)
         ChangeControls(form.Name, form.Controls, dict)
     End Sub

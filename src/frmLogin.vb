@@ -16,13 +16,13 @@ Imports System.Text
 Imports System.Text.RegularExpressions
 Imports System.Web
 Imports System.Collections.Concurrent
-Imports iMESClientHandler.clsClientHnadler
+Imports iMESClientHandler.clsClientHandler
 Imports iMESExceptionManager
 Imports System.ComponentModel
 Imports VB = Microsoft.VisualBasic
 Public Class frmLogin
     Inherits System.Windows.Forms.Form
-    Public ClientHandler As New iMESClientHandler.clsClientHnadler
+    Public ClientHandler As New iMESClientHandler.clsClientHandler
 
 #Region "Variables Declare"
     Dim InXml As String
@@ -513,7 +513,7 @@ ERROR_CHPWD:
             gLanguageMode = cboLanguageMode.Value
             ExceptionManager.LanguageMode = gLanguageMode
 
-            ResourceFileHanlder.GetGlobalResourceDictionary(gLanguageMode)
+            ResourceFileHandler.GetGlobalResourceDictionary(gLanguageMode)
             ExeChangeResource(Me, gLanguageMode)
             ShowVersion()
             If cboEnvironment.SelectedIndex <> -1 Then
@@ -762,7 +762,7 @@ ERROR_CHPWD:
             Next
 
 
-            COM_Kit.ResourceFileHanlder.GetGlobalResourceDictionary(COM_Kit.clsGlobalVariables.gLanguageMode)
+            COM_Kit.ResourceFileHandler.GetGlobalResourceDictionary(COM_Kit.clsGlobalVariables.gLanguageMode)
             COM_Kit.clsKit.ExeChangeResource(Me, COM_Kit.clsGlobalVariables.gLanguageMode)
 
 

@@ -25,7 +25,7 @@ Public Class ClientTests
     Public Sub LoginInfoIsWrittenRemovedAndCleared()
         Dim folder As String = NewFolder()
         Dim file As String = Path.Combine(folder, "LoginInfo.xml")
-        Dim handler As New clsClientHnadler With {.AppRes = folder, .UserNo = "ADMIN"}
+        Dim handler As New clsClientHandler With {.AppRes = folder, .UserNo = "ADMIN"}
 
         handler.WriteLoginInfo()
         Assert.Equal("ADMIN", XDocument.Load(file).Root.Element("UserNo").Value)

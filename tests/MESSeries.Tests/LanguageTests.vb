@@ -12,7 +12,7 @@ Public Class LanguageTests
                           "0000-200001" & vbTab & "必要資料：{0}" & vbLf & "frmTest" & vbTab & "測試" & vbLf &
                           "frmTest.lblUserNo" & vbTab & "帳號" & vbLf)
         gLanguageMode = "en"
-        ResourceFileHanlder.GetGlobalResourceDictionary("en")
+        ResourceFileHandler.GetGlobalResourceDictionary("en")
     End Sub
 
     <Fact>

@@ -1,5 +1,5 @@
 ''' <summary>Language files: {gAppPath}\{language}.txt, UTF-8, one "key TAB translation" a line.</summary>
-Public Class ResourceFileHanlder
+Public Class ResourceFileHandler
     Private Shared currentLanguage As String = ""
     Private Shared current As New Dictionary(Of String, String)
 

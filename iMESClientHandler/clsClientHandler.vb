@@ -4,7 +4,7 @@ Imports System.Net.Sockets
 Imports COM_Kit
 
 ''' <summary>The login info shared with the client's other processes (LoginInfo.xml in AppRes), and auto logout.</summary>
-Public Class clsClientHnadler
+Public Class clsClientHandler
     Private Const LoginInfoFile As String = "LoginInfo.xml"
     Private WithEvents tmrLogout As System.Windows.Forms.Timer
 
