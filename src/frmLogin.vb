@@ -49,7 +49,7 @@ Public Class frmLogin
     Private wsUpdateResource As New Global.MESSeries.wsUpdateResource.wsUpdateResource
     Dim tblSYSPara As String = String.Empty
     Dim strClickOnceUri As String = ""
-    Private sbResouceFileCheck As New System.Text.StringBuilder
+    Private sbResourceFileCheck As New System.Text.StringBuilder
     Dim strUpdResLogFileName As String = "MESUpdRESFile.log"
     Private strUpdResMsg As String = ""
 
@@ -88,9 +88,9 @@ Public Class frmLogin
             Dim QueryParam As System.Collections.Specialized.NameValueCollection = Nothing
             btnClearCache.Visible = False
 
-            Dim oCurrentThraed As Thread = Thread.CurrentThread
+            Dim oCurrentThread As Thread = Thread.CurrentThread
             'Setting the Current Culture to US
-            oCurrentThraed.CurrentCulture = System.Globalization.CultureInfo.CreateSpecificCulture("en-US")
+            oCurrentThread.CurrentCulture = System.Globalization.CultureInfo.CreateSpecificCulture("en-US")
 
             If System.Deployment.Application.ApplicationDeployment.IsNetworkDeployed Then
                 COM_Kit.clsGlobalVariables.gAppPath = System.Environment.GetEnvironmentVariable("APPDATA") & "\zalriLor\MESSeries"
@@ -110,7 +110,7 @@ Public Class frmLogin
                                "AppBase Directory: " & strAppBase & vbCrLf &
                                "AppRes Directory: " & strAppResFolder & vbCrLf &
                                "ClickOnce Uri: " & strClickOnceUri
-                sbResouceFileCheck.AppendLine(strUpdResMsg)
+                sbResourceFileCheck.AppendLine(strUpdResMsg)
 
                 Try
                     COM_Kit.clsGlobalVariables.gConfigFile.Load(COM_Kit.clsGlobalVariables.gConfigFileFullName)
@@ -961,7 +961,7 @@ ERROR_CHPWD:
                 Exit Function
             End If
             strUpdResMsg = Now.ToString("yyyy/MM/dd HH:mm:ss_fff") & ", Load Sever DownLoad File List, Total " & dsGetFileListResult.Tables(0).Rows.Count & " File(s)."
-            sbResouceFileCheck.AppendLine(strUpdResMsg)
+            sbResourceFileCheck.AppendLine(strUpdResMsg)
 
             dsGetFileListResult.Tables(0).Columns.Add("CopyFlag", Type.GetType("System.String"))
 
@@ -1034,10 +1034,10 @@ ERROR_CHPWD:
                     If bolFileExists Then
                         sngMySingleFileMd5Hash = ComputeFileMd5Hash(thisFilePath, False, True, True)
                         strUpdResMsg = Now.ToString("yyyy/MM/dd HH:mm:ss_fff") & ", Check FileName: " & rdv.Item("FileName").ToString & ", FileCheckSum:" & rdv.Item("MD5Hash") & ", Local FileCheckSum:" & sngMySingleFileMd5Hash
-                        sbResouceFileCheck.AppendLine(strUpdResMsg)
+                        sbResourceFileCheck.AppendLine(strUpdResMsg)
                     Else
                         strUpdResMsg = Now.ToString("yyyy/MM/dd HH:mm:ss_fff") & ", Check FileName: " & rdv.Item("FileName").ToString & ", FileCheckSum:" & rdv.Item("MD5Hash") & ", Local File not exists."
-                        sbResouceFileCheck.AppendLine(strUpdResMsg)
+                        sbResourceFileCheck.AppendLine(strUpdResMsg)
                     End If
 
                     If Not bolFileExists OrElse sngMySingleFileMd5Hash <> rdv.Item("MD5Hash") Then
@@ -1062,7 +1062,7 @@ ERROR_CHPWD:
                         strUpdResMsg = Now.ToString("yyyy/MM/dd HH:mm:ss_fff") & ", FileName:" & rdv.Item("FileName").ToString & " matched, , LastWriteTime:" & Convert.ToDateTime(rdv.Item("ModifyDate")).ToString("yyyy/MM/dd HH:mm:ss") & "."
 
                     End If
-                    sbResouceFileCheck.AppendLine(strUpdResMsg)
+                    sbResourceFileCheck.AppendLine(strUpdResMsg)
 
 
                 End If
@@ -1072,7 +1072,7 @@ ERROR_CHPWD:
             If Not dsGetFileListResult.Tables(0).Select("CopyFlag='Y'").Length.Equals(0) Then
                 strUpdResLogMsg = "Auto update resource download completed, Local DateTime:" & Now.ToString("yyyy/MM/dd HH:mm:ss") & ", Process " & dsGetFileListResult.Tables(0).Compute("Count(FileName)", "CopyFlag='Y'") & " File(s)" & ", Cost " & (sw.ElapsedMilliseconds / 1000).ToString("0.00") & "sec."
                 SaveUpdateLog(strUpdResLogMsg, IIf(autoUpdateResource, "automatic", "manual"))
-                sbResouceFileCheck.AppendLine(strUpdResLogMsg)
+                sbResourceFileCheck.AppendLine(strUpdResLogMsg)
                 Dim blnLostEssentialFiles_NotExists As Boolean = False
                 Dim blnLostEssentialFiles_NotMatched As Boolean = False
                 For Each rdr As DataRow In dsGetFileListResult.Tables(0).Select("CopyFlag='Y'")
@@ -1096,17 +1096,17 @@ ERROR_CHPWD:
 
             Else
                 strUpdResLogMsg = "Auto update resource checked completed, no file need to download, Local DateTime:" & Now.ToString("yyyy/MM/dd HH:mm:ss") & ", Cost " & (sw.ElapsedMilliseconds / 1000).ToString("0.00") & "sec."
-                sbResouceFileCheck.AppendLine(strUpdResLogMsg)
+                sbResourceFileCheck.AppendLine(strUpdResLogMsg)
             End If
 
             ResultBoolean = True
 
         Catch ex As Exception
             strUpdResMsg = System.Reflection.MethodBase.GetCurrentMethod().Name & " has error. " & ex.Message
-            sbResouceFileCheck.AppendLine(strUpdResMsg)
+            sbResourceFileCheck.AppendLine(strUpdResMsg)
             SaveUpdateLog(ex.Message, IIf(autoUpdateResource, "automatic", "manual"))
         Finally
-            WriteTextLog(sbResouceFileCheck.ToString)
+            WriteTextLog(sbResourceFileCheck.ToString)
 
         End Try
 
@@ -1115,12 +1115,12 @@ ERROR_CHPWD:
     End Function
 #End Region
 
-    Public Sub DeleteFiles(ByVal TargetFolder As String, Optional ByVal ExtentionFilter As String = "*.*", Optional ByVal IgnoreError As Boolean = False)
+    Public Sub DeleteFiles(ByVal TargetFolder As String, Optional ByVal ExtensionFilter As String = "*.*", Optional ByVal IgnoreError As Boolean = False)
         Try
             Dim oDir As System.IO.DirectoryInfo = New System.IO.DirectoryInfo(TargetFolder)
             If oDir.Exists = False Then Exit Sub
 
-            Dim FileCollection As System.IO.FileInfo() = oDir.GetFiles(ExtentionFilter)
+            Dim FileCollection As System.IO.FileInfo() = oDir.GetFiles(ExtensionFilter)
             For Each MyFile As System.IO.FileInfo In FileCollection
                 Try
                     MyFile.Delete()
@@ -1177,7 +1177,7 @@ ERROR_CHPWD:
 
     End Sub
     Private Function ComputeFileMd5Hash(FilePath As String,
-                                        Optional FromatDashSymbol As Boolean = True,
+                                        Optional FormatDashSymbol As Boolean = True,
                                         Optional RemoveDashSymbol As Boolean = True,
                                         Optional CharacterCasingToLower As Boolean = True) As String
         Dim funcReturn As String = ""
@@ -1193,7 +1193,7 @@ ERROR_CHPWD:
             If RemoveDashSymbol = True Then
                 md5HashText = md5HashText.Replace("-", "")
             End If
-            If FromatDashSymbol = True Then
+            If FormatDashSymbol = True Then
                 For myIndex As Integer = 0 To md5HashText.Length - 1
                     If myIndex > 0 AndAlso
                         (myIndex Mod 4) = 0 AndAlso
@@ -1236,8 +1236,8 @@ ERROR_CHPWD:
                 End If
             End If
 
-            Using LogStraemWriter As StreamWriter = New StreamWriter(strAppResFolder & strUpdResLogFileName, True, System.Text.Encoding.Default)
-                LogStraemWriter.WriteLine(FileContent)
+            Using LogStreamWriter As StreamWriter = New StreamWriter(strAppResFolder & strUpdResLogFileName, True, System.Text.Encoding.Default)
+                LogStreamWriter.WriteLine(FileContent)
             End Using
 
         Catch ex As Exception
@@ -1523,7 +1523,7 @@ ERROR_CHPWD:
         End Try
     End Sub
 
-    Private Sub ExtraceFile(res As String, p As String)
+    Private Sub ExtractFile(res As String, p As String)
         Try
             Dim assm = [Assembly].GetExecutingAssembly()
             Using m = New BufferedStream(assm.GetManifestResourceStream(res))
@@ -1547,10 +1547,10 @@ ERROR_CHPWD:
 
     Private Function InstallFont_UseProcess(args As String) As String
         Dim proc As Process = New Process()
-        Dim imesTitle = "-2"
+        Dim exitCode = "-2"
         Dim psi = New ProcessStartInfo(Path.Combine(gAppPath, "InstallFont.exe"))
         Try
-            ExtraceFile("MESSeries.InstallFont.exe", psi.FileName)
+            ExtractFile("MESSeries.InstallFont.exe", psi.FileName)
             psi.Arguments = args
             psi.WindowStyle = ProcessWindowStyle.Hidden
             psi.UseShellExecute = True
@@ -1558,14 +1558,14 @@ ERROR_CHPWD:
             proc.StartInfo = psi
             proc.Start()
             proc.WaitForExit()
-            imesTitle = proc.ExitCode.ToString()
+            exitCode = proc.ExitCode.ToString()
         Catch ex As Exception
             ExceptionManager.iMESShowDialog("0000-200091",
                                    "[%Font install failed%] " & ex.Message,
                                    ex.ToString, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
 
-        Return imesTitle
+        Return exitCode
     End Function
 
     Private Sub NoticeFontChange()
@@ -1655,11 +1655,11 @@ ERROR_CHPWD:
             End While
 
             strUpdResMsg = Now.ToString("yyyy/MM/dd HH:mm:ss_fff") & ", Start Process delete previous Assembly file(s)" & vbCrLf & Space(80).Replace(" ", "=")
-            sbResouceFileCheck.AppendLine(strUpdResMsg)
+            sbResourceFileCheck.AppendLine(strUpdResMsg)
             Dim ArrayOfMESExeFileName = {"COM_*.dll", "IU_*.dll", "UR_*.dll", "SS_*.dll", "WP_*.dll", "BR_*.dll", "ET_*.dll", "ML_*.dll", "EP_*.dll", "OP_*.dll", "PS_*.dll", "PD_*.dll", "QC_*.dll", "SC_*.dll", "SD_*.dll", "ES_*.dll", "IV_*.dll", "OE_*.dll", "PM_*.dll", "RT_*.dll", "AT_*.dll", "DT_*.dll", "MA_*.dll", "IW_*.dll", "iMES*.dll"}
-            Dim intExeFine As Integer = 0
-            While intExeFine < ArrayOfMESExeFileName.Length
-                Dim strMESExeFileName As String = ArrayOfMESExeFileName(intExeFine)
+            Dim intExeFile As Integer = 0
+            While intExeFile < ArrayOfMESExeFileName.Length
+                Dim strMESExeFileName As String = ArrayOfMESExeFileName(intExeFile)
                 For Each myFile As String In My.Computer.FileSystem.GetFiles(
                             strAssemblyPath,
                             FileIO.SearchOption.SearchAllSubDirectories,
@@ -1668,22 +1668,22 @@ ERROR_CHPWD:
 
                     Else
                         strUpdResMsg = "delete FileName:" & myFile.Substring(myFile.LastIndexOf("\") + 1)
-                        sbResouceFileCheck.AppendLine(strUpdResMsg)
+                        sbResourceFileCheck.AppendLine(strUpdResMsg)
                         My.Computer.FileSystem.DeleteFile(myFile)
 
                     End If
 
 
                 Next
-                intExeFine += 1
+                intExeFile += 1
             End While
             strUpdResMsg = Space(80).Replace(" ", "=") & vbCrLf & Now.ToString("yyyy/MM/dd HH:mm:ss_fff") & ", End Process delete previous Assembly file(s)"
-            sbResouceFileCheck.AppendLine(strUpdResMsg)
+            sbResourceFileCheck.AppendLine(strUpdResMsg)
         Catch ex As Exception
             strUpdResMsg = System.Reflection.MethodBase.GetCurrentMethod().Name & " has error. " & ex.Message
-            sbResouceFileCheck.AppendLine(strUpdResMsg)
+            sbResourceFileCheck.AppendLine(strUpdResMsg)
         Finally
-            WriteTextLog(sbResouceFileCheck.ToString)
+            WriteTextLog(sbResourceFileCheck.ToString)
         End Try
 
     End Sub
@@ -1717,11 +1717,11 @@ ERROR_CHPWD:
             End While
 
             strUpdResMsg = Now.ToString("yyyy/MM/dd HH:mm:ss_fff") & ", Start Process delete previous Assembly file(s)" & vbCrLf & Space(80).Replace(" ", "=")
-            sbResouceFileCheck.AppendLine(strUpdResMsg)
+            sbResourceFileCheck.AppendLine(strUpdResMsg)
             Dim ArrayOfMESExeFileName = {"COM_*.dll", "IU_*.dll", "UR_*.dll", "SS_*.dll", "WP_*.dll", "BR_*.dll", "ET_*.dll", "ML_*.dll", "EP_*.dll", "OP_*.dll", "PS_*.dll", "PD_*.dll", "QC_*.dll", "SC_*.dll", "SD_*.dll", "ES_*.dll", "IV_*.dll", "OE_*.dll", "PM_*.dll", "RT_*.dll", "AT_*.dll", "DT_*.dll", "MA_*.dll", "IW_*.dll", "iMES*.dll"}
-            Dim intExeFine As Integer = 0
-            While intExeFine < ArrayOfMESExeFileName.Length
-                Dim strMESExeFileName As String = ArrayOfMESExeFileName(intExeFine)
+            Dim intExeFile As Integer = 0
+            While intExeFile < ArrayOfMESExeFileName.Length
+                Dim strMESExeFileName As String = ArrayOfMESExeFileName(intExeFile)
                 For Each myFile As String In My.Computer.FileSystem.GetFiles(
                             strAssemblyPath,
                             FileIO.SearchOption.SearchAllSubDirectories,
@@ -1730,22 +1730,22 @@ ERROR_CHPWD:
 
                     Else
                         strUpdResMsg = "delete FileName:" & myFile.Substring(myFile.LastIndexOf("\") + 1)
-                        sbResouceFileCheck.AppendLine(strUpdResMsg)
+                        sbResourceFileCheck.AppendLine(strUpdResMsg)
                         My.Computer.FileSystem.DeleteFile(myFile)
 
                     End If
 
 
                 Next
-                intExeFine += 1
+                intExeFile += 1
             End While
             strUpdResMsg = Space(80).Replace(" ", "=") & vbCrLf & Now.ToString("yyyy/MM/dd HH:mm:ss_fff") & ", End Process delete previous Assembly file(s)"
-            sbResouceFileCheck.AppendLine(strUpdResMsg)
+            sbResourceFileCheck.AppendLine(strUpdResMsg)
         Catch ex As Exception
             strUpdResMsg = System.Reflection.MethodBase.GetCurrentMethod().Name & " has error. " & ex.Message
-            sbResouceFileCheck.AppendLine(strUpdResMsg)
+            sbResourceFileCheck.AppendLine(strUpdResMsg)
         Finally
-            WriteTextLog(sbResouceFileCheck.ToString)
+            WriteTextLog(sbResourceFileCheck.ToString)
         End Try
 
     End Sub
@@ -1816,8 +1816,8 @@ ERROR_CHPWD:
         Return Param
     End Function
 
-    Private Function GetSrartString() As System.Collections.Specialized.NameValueCollection
-        Dim SrartParam As System.Collections.Specialized.NameValueCollection = Nothing
+    Private Function GetStartString() As System.Collections.Specialized.NameValueCollection
+        Dim StartParam As System.Collections.Specialized.NameValueCollection = Nothing
         Me.xmlList = COM_Kit.clsGlobalVariables.gConfigFile.SelectNodes("//applicationSettings/MESSeries.My.MySettings/setting")
         For intPos As Integer = 0 To Me.xmlList.Count - 1
             If Me.xmlList.Item(intPos).Attributes.Item("0").Value = "MESSeries_wsUpdateResource_wsUpdateResource" Then
@@ -1828,7 +1828,7 @@ ERROR_CHPWD:
         gMESWebServiceHost = "203.0.113.10/Site_Production_MESws_STD"
 
 
-        Return SrartParam
+        Return StartParam
     End Function
 #End Region
 
