@@ -274,7 +274,7 @@ Public Class frmLogin
             gSFCWebServiceHost = GetAppSettings("SFCWebServiceHost")
             gERPWebServiceHost = GetAppSettings("ERPWebServiceHost")
             gRTDWebServiceHost = GetAppSettings("RtdWebServiceHost")
-            If GetAppSettings("EnableSSL").ToString.ToUpper = "TRUE" Then
+            If GetAppSettings("EnableSSL").ToUpper = "TRUE" Then
                 gEnableSSL = True
             End If
 
@@ -407,7 +407,7 @@ ERROR_CHPWD:
                 If bolIsChangePwd Then
 
                     '2020/03/14 背景刪除多執行緒動作，以便優化功能 Begin
-                    Dim result = ThreadPool.QueueUserWorkItem(AddressOf funDeleteAssembly, Nothing)
+                    ThreadPool.QueueUserWorkItem(AddressOf funDeleteAssembly, Nothing)
                     '2020/03/14 背景刪除多執行緒動作，以便優化功能 End
 
                     Dim m_Main As New frmMain
@@ -489,13 +489,13 @@ ERROR_CHPWD:
 
     Private Sub txtUserNo_KeyPress(ByVal sender As Object, _
                         ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUserNo.KeyPress
-        If (e.KeyChar = Convert.ToChar(13)) Then
+        If (e.KeyChar = ControlChars.Cr) Then
             SendKeys.Send("{TAB}")
         End If
     End Sub
     Private Sub txtPassword_KeyPress(ByVal sender As Object,
                                      ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPassword.KeyPress
-        If (e.KeyChar = Convert.ToChar(13)) Then
+        If (e.KeyChar = ControlChars.Cr) Then
             btnLogin_Click(sender, e)
         End If
 
@@ -556,7 +556,7 @@ ERROR_CHPWD:
 #Region "Function Collection"
 
     Private Function funLoadSYSParameter() As String
-        Dim rMac, rMsg As String
+        Dim rMac As String
         rMac = String.Empty
         'call by Manual Resource Update Action 
         If Not IsNothing(dsTemp.Tables(tblSYSPara)) Then
@@ -753,8 +753,8 @@ ERROR_CHPWD:
             Dim xmlList As XmlNodeList = COM_Kit.clsGlobalVariables.gConfigFile.SelectNodes("//configuration/appSettings/add")
             For Each xmlNode As XmlNode In xmlList
                 If xmlNode.Attributes("key").Value = "LanguageMode" Then
-                    If xmlNode.Attributes("value").Value.ToString <> "" Then
-                        COM_Kit.clsGlobalVariables.gLanguageMode = xmlNode.Attributes("value").Value.ToString
+                    If xmlNode.Attributes("value").Value <> "" Then
+                        COM_Kit.clsGlobalVariables.gLanguageMode = xmlNode.Attributes("value").Value
                         cboLanguageMode.Value = COM_Kit.clsGlobalVariables.gLanguageMode
                         Exit For
                     End If
@@ -951,8 +951,7 @@ ERROR_CHPWD:
             End Try
 
             'First, ge file list.
-            Dim dsGetFileListResult As New DataSet
-            dsGetFileListResult = GetFileList()
+            Dim dsGetFileListResult As DataSet = GetFileList()
             If dsGetFileListResult Is Nothing OrElse IsDBNull(dsGetFileListResult) OrElse dsGetFileListResult.Tables.Count = 0 Then
                 ExceptionManager.iMESMsgBoxShowDialog(COM_Kit.clsKit.ChgTranslateName_Msg("0000-200002",
                                                                               "[%Can not find the files to update%]."),
@@ -1385,8 +1384,6 @@ ERROR_CHPWD:
         Return rValue
     End Function
     Private Function GetFileList() As DataSet
-        Dim returnDs As DataSet
-
         Dim dsReturnValue As New DataSet
         Dim funcName As String
         Dim returnXML As New XmlDocument
@@ -1416,8 +1413,7 @@ ERROR_CHPWD:
                     tmpStringReader.Close()
                 End If
 
-                returnDs = dsReturnValue
-                Return returnDs
+                Return dsReturnValue
             Else
                 ExceptionManager.iMESShowDialog(GetExceptionCode(returnXML),
                                         GetExceptionSysMsg(returnXML),
@@ -1442,7 +1438,7 @@ ERROR_CHPWD:
             Cursor.Current = Cursors.Default
         End Try
 
-        Return returnDs
+        Return Nothing
     End Function
 
 

@@ -109,7 +109,7 @@ Public Class LoginTests
     Public Sub MainWindowNotesKeyAndMousePressesAndSwallowsNoMessage()
         Dim lastActive As FieldInfo = GetType(MESSeries.frmMain).GetField("_LastActive", BindingFlags.NonPublic Or BindingFlags.Instance)
         Using main As New MESSeries.frmMain
-            For Each msg As Integer In {256, 513, 516, 512}
+            For Each msg As Integer In {MESSeries.frmMain.WM_KEYDOWN, MESSeries.frmMain.WM_LBUTTONDOWN, MESSeries.frmMain.WM_RBUTTONDOWN, 512}
                 lastActive.SetValue(main, Date.MinValue)
                 Assert.False(main.PreFilterMessage(Message.Create(IntPtr.Zero, msg, IntPtr.Zero, IntPtr.Zero)))
                 Assert.Equal(msg <> 512, CDate(lastActive.GetValue(main)) > Date.MinValue)
